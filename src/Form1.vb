@@ -144,8 +144,7 @@ Public Class Form1
                     For k As Integer = 0 To kata.Length - 1
                         If kata(k) = TextBox1.Text.ToString.ToUpper Then
                             If temp2(i) = iterator.ToString() Then
-                                TreeView1.Nodes.Item(xIndex).Nodes.Add(node.Value.Trim())
-                                xIndex = xIndex + 1
+                                TreeView1.Nodes.Item(i).Nodes.Add(node.Value.Trim())
                                 xIndexSearch = xIndexSearch & iterator & " "
                             End If
                         End If
@@ -159,13 +158,14 @@ Public Class Form1
             Dim temp5() As String = xIndexSearch.Split(" ")
             TreeView2.Nodes.Clear()
             ' temp5 ends with one empty entry, so GetUpperBound(0) equals the number of matches.
-            ' Each copied node is read as having title, description and link children in that
-            ' order.
+            ' Each match's node in TreeView1 is the one of its place in temp2, read as having title,
+            ' description and link children in that order.
             For i As Integer = 0 To temp5.GetUpperBound(0) - 1
-                TreeView2.Nodes.Add(TreeView1.Nodes(i).Text)
-                TreeView2.Nodes(TreeView2.Nodes.Count - 1).Nodes.Add(TreeView1.Nodes(i).Nodes(0).Text)
-                TreeView2.Nodes(TreeView2.Nodes.Count - 1).Nodes.Add(TreeView1.Nodes(i).Nodes(1).Text)
-                TreeView2.Nodes(TreeView2.Nodes.Count - 1).Nodes.Add(TreeView1.Nodes(i).Nodes(2).Text)
+                Dim n As TreeNode = TreeView1.Nodes(Array.IndexOf(temp2, temp5(i)))
+                TreeView2.Nodes.Add(n.Text)
+                TreeView2.Nodes(TreeView2.Nodes.Count - 1).Nodes.Add(n.Nodes(0).Text)
+                TreeView2.Nodes(TreeView2.Nodes.Count - 1).Nodes.Add(n.Nodes(1).Text)
+                TreeView2.Nodes(TreeView2.Nodes.Count - 1).Nodes.Add(n.Nodes(2).Text)
             Next
         End If
        
