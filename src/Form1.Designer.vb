@@ -153,7 +153,7 @@ Partial Class Form1
         'DateTimePicker1
         '
         Me.DateTimePicker1.Location = New System.Drawing.Point(6, 25)
-        Me.DateTimePicker1.MaxDate = New Date(2011, 10, 15, 0, 0, 0, 0)
+        Me.DateTimePicker1.MaxDate = Date.Today
         Me.DateTimePicker1.Name = "DateTimePicker1"
         Me.DateTimePicker1.Size = New System.Drawing.Size(136, 20)
         Me.DateTimePicker1.TabIndex = 0

@@ -84,6 +84,10 @@ Public Class Form1Tests
             Assert.Equal({"Sat, 15 Oct 2011 10:00:00 GMT", "Sat, 15 Oct 2011 12:30:00 GMT"}, Texts(f.TreeView1.Nodes))
             Assert.Equal({"Tablet Android baru", "<p>Tablet <i>Android</i> dengan layar lebar. Lihat http://example.test/tablet</p>", "http://example.test/tablet"}, Texts(f.TreeView1.Nodes(1).Nodes))
             Assert.True(f.TreeView1.Visible)
+            f.ComboBox1.SelectedIndex = 3
+            f.DateTimePicker1.Value = New Date(2026, 1, 2)
+            Press(f.Button2)
+            Assert.Equal({"Fri, 02 Jan 2026 10:30:00 GMT"}, Texts(f.TreeView1.Nodes))
         End Using
     End Sub
 
