@@ -146,6 +146,7 @@ Public Class Form1
                             If temp2(i) = iterator.ToString() Then
                                 TreeView1.Nodes.Item(i).Nodes.Add(node.Value.Trim())
                                 xIndexSearch = xIndexSearch & iterator & " "
+                                Exit For
                             End If
                         End If
 

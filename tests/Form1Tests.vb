@@ -104,6 +104,10 @@ Public Class Form1Tests
             f.TextBox1.Text = "laptop"
             Assert.Equal({"Succses", ""}, Press(f.Button2))
             Assert.Empty(f.TreeView2.Nodes)
+            f.ComboBox1.SelectedIndex = 2
+            f.TextBox1.Text = "batik"
+            Assert.Equal({"Succses", "0 "}, Press(f.Button2))
+            Assert.Equal({"Batik tulis atau batik cap", "<p>Batik <b>modern</b> makin digemari. http://example.test/batik</p>", "http://example.test/batik"}, Texts(Assert.Single(f.TreeView2.Nodes.Cast(Of TreeNode)).Nodes))
         End Using
     End Sub
 
