@@ -37,8 +37,11 @@ Public Class Form1
         TreeView2.Visible = False
         TreeView1.Visible = True
         Me.Cursor = Cursors.WaitCursor
-        doc.Load(xUrl)
-        Me.Cursor = Cursors.Default
+        Try
+            doc.Load(xUrl)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
 
         ' True lists every item, and False filters by the picked date and an optional word.
         If status = True Then
