@@ -15,7 +15,7 @@ Public Class Form1
     Dim nav As XPathNavigator = doc.CreateNavigator
     Dim xIndex As Integer = 0
     Dim iterator As Integer = 0
-    Dim temp2() As String
+    Dim dayItems() As String
     Dim xIndexSearch As String = ""
 
     Sub XMLLoad()
@@ -93,7 +93,7 @@ Public Class Form1
     Sub treeFalse(ByVal St As Boolean)
         TreeView2.Visible = False
         TreeView1.Visible = True
-        Dim temp As String = ""
+        Dim dayList As String = ""
         Dim tanggal As XPathNodeIterator = nav.Select("/rss/channel/item/pubDate")
         iterator = 0
         xIndex = 0
@@ -106,21 +106,21 @@ Public Class Form1
                 ' In this view the top-level node text is the pubDate. Title, description and link
                 ' follow as children.
                 TreeView1.Nodes.Add(node.Value.Trim())
-                temp = temp & iterator.ToString() & " "
+                dayList = dayList & iterator.ToString() & " "
             End If
             iterator = iterator + 1
         End While
-        ' For matches at items 1 and 3, temp is "1 3 " and temp2 is {"1","3",""}. The trailing
+        ' For matches at items 1 and 3, dayList is "1 3 " and dayItems is {"1","3",""}. The trailing
         ' empty entry never equals an index.
-        temp2 = temp.Split(" ")
+        dayItems = dayList.Split(" ")
         If St = True Then
             Dim titleNode As XPathNodeIterator = nav.Select("/rss/channel/item/title")
             iterator = 0
             xIndex = 0
             While (titleNode.MoveNext())
                 Dim node As XPathNavigator = titleNode.Current
-                For i As Integer = 0 To temp2.Length - 1
-                    If temp2(i) = iterator.ToString() Then
+                For i As Integer = 0 To dayItems.Length - 1
+                    If dayItems(i) = iterator.ToString() Then
                         ' xIndex counts only matched items, so the k-th matching title goes under
                         ' the k-th date node added above.
                         TreeView1.Nodes.Item(xIndex).Nodes.Add(node.Value.Trim())
@@ -143,10 +143,10 @@ Public Class Form1
                 ' Words are split on single spaces and uppercased, so matching ignores case but
                 ' needs the whole word. Punctuation attached to a word prevents a match.
                 Dim kata() As String = titleNode.Current.ToString.ToUpper.Split(" ")
-                For i As Integer = 0 To temp2.Length - 1
+                For i As Integer = 0 To dayItems.Length - 1
                     For k As Integer = 0 To kata.Length - 1
                         If kata(k) = TextBox1.Text.ToString.ToUpper Then
-                            If temp2(i) = iterator.ToString() Then
+                            If dayItems(i) = iterator.ToString() Then
                                 TreeView1.Nodes.Item(i).Nodes.Add(node.Value.Trim())
                                 xIndexSearch = xIndexSearch & iterator & " "
                                 Exit For
@@ -159,13 +159,13 @@ Public Class Form1
             End While
             descLink()
             MsgBox(xIndexSearch)
-            Dim temp5() As String = xIndexSearch.Split(" ")
+            Dim foundItems() As String = xIndexSearch.Split(" ")
             TreeView2.Nodes.Clear()
-            ' temp5 ends with one empty entry, so GetUpperBound(0) equals the number of matches.
-            ' Each match's node in TreeView1 is the one of its place in temp2, read as having title,
+            ' foundItems ends with one empty entry, so GetUpperBound(0) equals the number of matches.
+            ' Each match's node in TreeView1 is the one of its place in dayItems, read as having title,
             ' description and link children in that order.
-            For i As Integer = 0 To temp5.GetUpperBound(0) - 1
-                Dim n As TreeNode = TreeView1.Nodes(Array.IndexOf(temp2, temp5(i)))
+            For i As Integer = 0 To foundItems.GetUpperBound(0) - 1
+                Dim n As TreeNode = TreeView1.Nodes(Array.IndexOf(dayItems, foundItems(i)))
                 TreeView2.Nodes.Add(n.Text)
                 TreeView2.Nodes(TreeView2.Nodes.Count - 1).Nodes.Add(n.Nodes(0).Text)
                 TreeView2.Nodes(TreeView2.Nodes.Count - 1).Nodes.Add(n.Nodes(1).Text)
@@ -180,8 +180,8 @@ Public Class Form1
         xIndex = 0
         While (descNode.MoveNext())
             Dim node2 As XPathNavigator = descNode.Current
-            For i As Integer = 0 To temp2.Length - 1
-                If temp2(i) = iterator.ToString() Then
+            For i As Integer = 0 To dayItems.Length - 1
+                If dayItems(i) = iterator.ToString() Then
                     TreeView1.Nodes.Item(xIndex).Nodes.Add(node2.Value.Trim())
                     xIndex = xIndex + 1
                 End If
@@ -193,8 +193,8 @@ Public Class Form1
         xIndex = 0
         While (linkNode.MoveNext())
             Dim node3 As XPathNavigator = linkNode.Current
-            For i As Integer = 0 To temp2.Length - 1
-                If temp2(i) = iterator.ToString() Then
+            For i As Integer = 0 To dayItems.Length - 1
+                If dayItems(i) = iterator.ToString() Then
                     TreeView1.Nodes.Item(xIndex).Nodes.Add(node3.Value.Trim())
                     xIndex = xIndex + 1
                 End If
