@@ -84,13 +84,13 @@ Public Class Form1
             MsgBox("Succses")
             ' An empty word filters by date only.
             If TextBox1.TextLength = 0 Then
-                treeFalse(True)
+                searchTree(True)
             Else
-                treeFalse(False)
+                searchTree(False)
             End If
         End If
     End Sub
-    Sub treeFalse(ByVal St As Boolean)
+    Sub searchTree(ByVal dateOnly As Boolean)
         TreeView2.Visible = False
         TreeView1.Visible = True
         Dim dayList As String = ""
@@ -113,7 +113,7 @@ Public Class Form1
         ' For matches at items 1 and 3, dayList is "1 3 " and dayItems is {"1","3",""}. The trailing
         ' empty entry never equals an index.
         dayItems = dayList.Split(" ")
-        If St = True Then
+        If dateOnly = True Then
             Dim titleNode As XPathNodeIterator = nav.Select("/rss/channel/item/title")
             iterator = 0
             xIndex = 0
