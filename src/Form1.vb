@@ -7,7 +7,6 @@ Imports System.Text.RegularExpressions
 Public Class Form1
     Dim xUrl As String
     Dim doc As New XmlDocument
-    Dim xLink As New Process
     ''' <summary>
     ''' nav is created once over doc and is reused after every doc.Load, so each query reads
     ''' whichever feed was loaded last.
@@ -142,10 +141,10 @@ Public Class Form1
                 Dim node As XPathNavigator = titleNode.Current
                 ' Words are split on single spaces and uppercased, so matching ignores case but
                 ' needs the whole word. Punctuation attached to a word prevents a match.
-                Dim kata() As String = titleNode.Current.ToString.ToUpper.Split(" ")
+                Dim kata() As String = node.Value.ToUpper.Split(" ")
                 For i As Integer = 0 To dayItems.Length - 1
                     For k As Integer = 0 To kata.Length - 1
-                        If kata(k) = TextBox1.Text.ToString.ToUpper Then
+                        If kata(k) = TextBox1.Text.ToUpper Then
                             If dayItems(i) = iterator.ToString() Then
                                 TreeView1.Nodes.Item(i).Nodes.Add(node.Value.Trim())
                                 xIndexSearch = xIndexSearch & iterator & " "
@@ -225,7 +224,7 @@ Public Class Form1
 
     Private Sub RichTextBox1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkClickedEventArgs) Handles RichTextBox1.LinkClicked
         ' The link always opens in Internet Explorer, not the default browser.
-        xLink = System.Diagnostics.Process.Start("IExplore.exe", e.LinkText)
+        Process.Start("IExplore.exe", e.LinkText)
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
